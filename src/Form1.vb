@@ -76,20 +76,20 @@ Public Class Form1
     ''' Lays out controls for the current form size; runs at load and on each resize.
     ''' </summary>
     Sub display()
-        Panel1.Width = Me.Width - Panel1.Left * 2
-        Button1.Top = Me.Height - Button1.Height - 4
-        Button1.Left = Me.Width - Button1.Width - 4
+        Panel1.Width = Me.ClientSize.Width - Panel1.Left * 2
+        Button1.Top = Me.ClientSize.Height - Button1.Height - 4
+        Button1.Left = Me.ClientSize.Width - Button1.Width - 4
         Dim sv
         sv = CDbl(Me.Height) / CDbl(Me.Width)
-        ListView1.Width = Me.Width - ListView1.Left * 2
-        ListView1.Height = Me.Height - ListView1.Top - Button1.Height - 8
+        ListView1.Width = Me.ClientSize.Width - ListView1.Left * 2
+        ListView1.Height = Me.ClientSize.Height - ListView1.Top - Button1.Height - 8
         Label5.Top = ListView1.Top + ListView1.Height + 4
         Panel2.Left = 0
         Panel2.Top = ListView1.Top
         ' Landscape (height not above width): Panel2 starts at the top and covers the header.
         If sv <= 1 Then Panel2.Top = 0
-        Panel2.Width = Me.Width
-        Panel2.Height = Me.Height - Panel2.Top
+        Panel2.Width = Me.ClientSize.Width
+        Panel2.Height = Me.ClientSize.Height - Panel2.Top
         'pic
         Dim xf
         ' The ratio comes from the image currently set, so the frame keeps that picture's aspect
@@ -116,7 +116,7 @@ Public Class Form1
         Button5.Left = Panel2.Width - Button5.Width * 4 - 10
 
         Label3.Width = Button5.Left - 6
-        ComboBox2.Left = Me.Width - ComboBox2.Width - 4
+        ComboBox2.Left = Me.ClientSize.Width - ComboBox2.Width - 4
     End Sub
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         vorschau()
