@@ -170,6 +170,7 @@ Partial Public Class Form1
         Me.ListView1.Columns.Add(Me.ColumnHeader2)
         Me.ListView1.Columns.Add(Me.ColumnHeader3)
         Me.ListView1.FullRowSelect = True
+        Me.ListView1.MultiSelect = False
         Me.ListView1.LargeImageList = Me.ImageList1
         Me.ListView1.Location = New System.Drawing.Point(4, 72)
         Me.ListView1.Size = New System.Drawing.Size(232, 168)
