@@ -11,7 +11,21 @@ Module Hilfe
         Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo(kultur)
         Dim f As New Form1()
         f.Show()
+        ' The window manager maximizes the form a moment later.
+        Warte(Function() False, 300)
         Return f
+    End Function
+
+    ''' <summary>
+    ''' Runs the message loop until bedingung holds or ms have passed; returns bedingung.
+    ''' </summary>
+    Function Warte(ByVal bedingung As Func(Of Boolean), Optional ByVal ms As Integer = 10000) As Boolean
+        Dim bis = Now.AddMilliseconds(ms)
+        Do Until bedingung() OrElse Now > bis
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Return bedingung()
     End Function
 
     Sub SchreibeListe(ByVal ParamArray zeilen() As String)
@@ -41,15 +55,21 @@ Module Hilfe
         t.Start()
     End Sub
 
+    Public Titel As String
+
     ''' <summary>
-    ''' Clicks the button of a MsgBox that gives this answer.
+    ''' Answers the next MsgBox with the button that bears this text ("OK", "Yes", "No") and keeps
+    ''' its title in Titel.
     ''' </summary>
-    Sub Klicke(ByVal f As Form, ByVal antwort As DialogResult)
-        For Each c As Control In f.Controls
-            If TypeOf c Is Button AndAlso CType(c, Button).DialogResult = antwort Then
-                CType(c, Button).PerformClick()
-                Exit Sub
-            End If
-        Next
+    Sub Antworte(ByVal knopf As String)
+        Antworte(Sub(box)
+                     Titel = box.Text
+                     For Each c As Control In box.Controls
+                         If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = knopf Then
+                             CType(c, Button).PerformClick()
+                             Exit Sub
+                         End If
+                     Next
+                 End Sub)
     End Sub
 End Module
