@@ -28,6 +28,24 @@ Module Hilfe
         Return bedingung()
     End Function
 
+    ''' <summary>
+    ''' Makes the working folder a new one whose windows/ holds the programs that Shellx starts,
+    ''' each a script that notes its name and argument in the returned file.
+    ''' </summary>
+    Function Programme() As String
+        Dim ordner = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(IO.Path.Combine(ordner, "windows"))
+        For Each name In {"player", "wmplayer", "iexplore", "tmail"}
+            Dim datei = IO.Path.Combine(ordner, "windows", name & ".exe")
+            IO.File.WriteAllText(datei, "#!/bin/sh" & vbLf & "echo " & name & " ""$*"" >> " & ordner & "/aufrufe.txt" & vbLf)
+            Process.Start("chmod", "+x " & datei).WaitForExit()
+        Next
+        ' Linux tells Windows\wmplayer.exe from windows\wmplayer.exe, where MONO_IOMAP does not.
+        Process.Start("ln", "-s windows " & ordner & "/Windows").WaitForExit()
+        Environment.CurrentDirectory = ordner
+        Return IO.Path.Combine(ordner, "aufrufe.txt")
+    End Function
+
     Sub SchreibeListe(ByVal ParamArray zeilen() As String)
         IO.Directory.CreateDirectory("/My Documents")
         IO.File.WriteAllLines(Liste, zeilen)
