@@ -8,4 +8,4 @@ mkdir -p "/My Documents"
 mono stubs/Server/bin/Debug/net48/Server.exe 8080 &
 trap "kill $!" EXIT
 cd src/bin/Debug/net48
-http_proxy=http://127.0.0.1:8080 MONO_IOMAP=all mono Webcams.exe
+http_proxy=http://127.0.0.1:8080 MONO_IOMAP=all MONO_WINFORMS_XIM_STYLE=disabled mono Webcams.exe
