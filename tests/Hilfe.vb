@@ -52,7 +52,7 @@ Module Hilfe
     End Sub
 
     ''' <summary>
-    ''' Hands the next modal box to aktion once it is active, from a timer, which runs while the
+    ''' Hands the topmost modal box to aktion once it is shown, from a timer, which runs while the
     ''' box waits.
     ''' </summary>
     Sub Antworte(ByVal aktion As Action(Of Form))
@@ -61,14 +61,12 @@ Module Hilfe
         t.Interval = 100
         AddHandler t.Tick, Sub()
                                ticks += 1
-                               For Each f As Form In Application.OpenForms
-                                   ' Past 5 s a box that was never activated is answered all the same.
-                                   If f.Modal AndAlso f.Visible AndAlso (f IsNot mb OrElse mb.Label1.Text = mbTitel OrElse ticks > 50) Then
-                                       t.Stop()
-                                       aktion(f)
-                                       Exit Sub
-                                   End If
-                               Next
+                               Dim f = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                               ' msgboxX fills in its text when activated; past 5 s one that was never
+                               ' activated is answered all the same.
+                               If f Is Nothing OrElse (f Is mb AndAlso mb.Label1.Text <> mbTitel AndAlso ticks <= 50) Then Exit Sub
+                               t.Stop()
+                               aktion(f)
                            End Sub
         t.Start()
     End Sub
