@@ -3,4 +3,4 @@
 # activate a form, and msgboxX fills in its text on activation.
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
-xvfb-run -a sh -c 'openbox & dotnet test tests "$@"; r=$?; kill $!; exit $r' sh "$@"
+xvfb-run -a sh -c 'openbox & timeout 1800 dotnet test tests "$@"; r=$?; kill $!; exit $r' sh "$@"
