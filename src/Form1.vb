@@ -91,22 +91,25 @@ Public Class Form1
         Panel2.Width = Me.ClientSize.Width
         Panel2.Height = Me.ClientSize.Height - Panel2.Top
         'pic
-        Dim xf
-        ' The ratio comes from the image currently set, so the frame keeps that picture's aspect
-        ' after a resize.
-        xf = CDbl(PictureBox1.Image.Width) / CDbl(PictureBox1.Image.Height)
-        PictureBox1.Width = Panel2.Width - 8
-        PictureBox1.Height = PictureBox1.Width / xf
-        If PictureBox1.Height > Panel2.Height - PictureBox1.Top Then
-            PictureBox1.Height = Panel2.Height - PictureBox1.Top - 4
-        End If
-        Dim vb
-        vb = CDbl(Me.Width) / CDbl(Me.Height)
-        If vb >= 1 Then
-            PictureBox1.Width = PictureBox1.Height * xf
-            PictureBox1.Left = (Panel2.Width - PictureBox1.Width) / 2
-        Else
-            PictureBox1.Left = 4
+        ' After a failed download there is no picture, and the frame keeps its size.
+        If Not PictureBox1.Image Is Nothing Then
+            Dim xf
+            ' The ratio comes from the image currently set, so the frame keeps that picture's aspect
+            ' after a resize.
+            xf = CDbl(PictureBox1.Image.Width) / CDbl(PictureBox1.Image.Height)
+            PictureBox1.Width = Panel2.Width - 8
+            PictureBox1.Height = PictureBox1.Width / xf
+            If PictureBox1.Height > Panel2.Height - PictureBox1.Top Then
+                PictureBox1.Height = Panel2.Height - PictureBox1.Top - 4
+            End If
+            Dim vb
+            vb = CDbl(Me.Width) / CDbl(Me.Height)
+            If vb >= 1 Then
+                PictureBox1.Width = PictureBox1.Height * xf
+                PictureBox1.Left = (Panel2.Width - PictureBox1.Width) / 2
+            Else
+                PictureBox1.Left = 4
+            End If
         End If
         ' Buttons sit right to left, 16 wide with 2 px gaps; Panel2.Width 240 puts them at 220,
         ' 202, 184 and 166.

@@ -71,6 +71,10 @@ Public Class VorschauTests
             ' Square: as high as tall, and as wide as high.
             f.pic("http://cam.example/quadrat.jpg")
             Assert.Equal(New Rectangle(CInt((breite - hoehe) / 2), 24, hoehe, hoehe), p.Bounds)
+            ' A failed download leaves no picture; a resize lays out the panel's buttons all the same.
+            f.pic("http://cam.example/fehlt.jpg")
+            f.ClientSize = New Size(300, 400)
+            Assert.Equal(280, f.Button2.Left)
             f.Close()
         End Using
     End Sub
