@@ -259,8 +259,8 @@ Public Class Form1
                     ' of file.
                     If satz <> Nothing Then
                         ' Each line holds name|location|URL; a line with fewer than three fields
-                        ' raises, and the Catch keeps only the rows read before it.
-                        strs = Split(satz, "|")
+                        ' gets the missing ones empty, so the rows after it are read too.
+                        strs = Split(satz & "||", "|")
                         Dim urx, bez, ber
                         urx = strs(0)
                         bez = strs(1)

@@ -75,9 +75,9 @@ Public Class Form2
 					' skipped too. The loop ends only at end of file.
 					If line <> Nothing Then
 						' Each line must be name|place|URL. Fields after the third are ignored. A
-						' line with fewer than three fields throws on the index, and the Catch
-						' stops loading there, keeping the rows read so far.
-						alllines = Split(line, "|")
+						' line with fewer than three fields gets the missing ones empty, so it and
+						' the rows after it are kept when the list is saved.
+						alllines = Split(line & "||", "|")
 						Dim arr1, arr2, arr3
 						arr1 = alllines(0)
 						arr2 = alllines(1)

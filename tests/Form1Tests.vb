@@ -26,10 +26,10 @@ Public Class Form1Tests
         f.ComboBox2.SelectedIndex = 1
         Assert.Equal("Nachrichten|Berlin|http://video.berlin.example/live.wmv;Strand|Sylt|http://video.sylt.example/strand.asx;", Zeilen(f))
         Assert.Equal("Auswahl: (2)", f.Label4.Text)
-        ' The blank line is skipped; the short line ends the reading and keeps the rows before it.
+        ' The blank line is skipped; the short line is read with its fields missing, and the rows after it too.
         f.ComboBox2.SelectedIndex = 2
-        Assert.Equal("Turm|Pisa|http://cam.pisa.example/turm.jpg;Brücke|Mostar|http://cam.mostar.example/b.jpg;", Zeilen(f))
-        Assert.Equal("Auswahl: (2)", f.Label4.Text)
+        Assert.Equal("Turm|Pisa|http://cam.pisa.example/turm.jpg;Brücke|Mostar|http://cam.mostar.example/b.jpg;kaputt|ohne URL|;Spät|Nie|http://x.example/y.jpg;", Zeilen(f))
+        Assert.Equal("Auswahl: (4)", f.Label4.Text)
         f.Close()
     End Sub
 

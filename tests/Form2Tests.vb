@@ -16,10 +16,11 @@ Public Class Form2Tests
 
     <Fact>
     Public Sub NeuUndHinzufuegenSpeichernDieListe()
-        SchreibeListe("Turm|Pisa|http://a.example/t.jpg")
+        ' A short line, such as one written by hand, is kept with the rows after it.
+        SchreibeListe("Notiz", "Turm|Pisa|http://a.example/t.jpg")
         Dim f = Starte("de-DE")
         Dim f2 = Oeffne(f)
-        Assert.Equal("Turm", f2.ListView1.Items(0).Text)
+        Assert.Equal("Turm", f2.ListView1.Items(1).Text)
         ' Portrait and landscape layouts follow the window's shape.
         f2.ClientSize = New Size(240, 320)
         Assert.Equal(New Point(160, 144), f2.Button1.Location)
@@ -30,12 +31,12 @@ Public Class Form2Tests
         Fuelle(f2, "Leer", "", "http://c.example/l.jpg")
         f2.Button3.PerformClick()
         Assert.Equal("", f2.TextBox1.Text & f2.TextBox2.Text & f2.TextBox3.Text)
-        Assert.Equal({"Turm|Pisa|http://a.example/t.jpg", "Dom|Köln|http://b.example/d.jpg"}, IO.File.ReadAllLines(Liste))
+        Assert.Equal({"Notiz||", "Turm|Pisa|http://a.example/t.jpg", "Dom|Köln|http://b.example/d.jpg"}, IO.File.ReadAllLines(Liste))
         f2.MenuItem5.PerformClick()
         Assert.False(f2.Visible)
         ' Back in the main window, the own list shows the rows as saved.
         f.ComboBox2.SelectedIndex = 2
-        Assert.Equal("Dom", f.ListView1.Items(1).Text)
+        Assert.Equal("Dom", f.ListView1.Items(2).Text)
         f.Close()
     End Sub
 
