@@ -110,6 +110,8 @@ Public Class Form2
 		End If
 		Dim name, ort, url
 		Dim selidx
+		' With no row selected the lookup below fails and -1 stays, so the guard exits.
+		selidx = -1
 		selidx = ListView1.SelectedIndices(0)
 		If selidx < 0 Then Exit Sub
 		name = ListView1.Items(selidx).Text
@@ -139,6 +141,7 @@ Public Class Form2
 		If TextBox1.Text = "" Or TextBox2.Text = "" Or TextBox3.Text = "" Then Exit Sub
 		If changex = True Then
 			Dim selidx
+			selidx = -1
 			selidx = ListView1.SelectedIndices(0)
 			If selidx < 0 Then Exit Sub
 			ListView1.Items(selidx).Text = TextBox1.Text
@@ -188,6 +191,7 @@ Public Class Form2
 		On Error Resume Next
 		InputPanel1.Enabled = False
 		Dim selidx
+		selidx = -1
 		selidx = ListView1.SelectedIndices(0)
 		If selidx < 0 Then Exit Sub
 		Dim antwort

@@ -63,6 +63,9 @@ Public Class Form2Tests
         SchreibeListe("Turm|Pisa|http://a.example/t.jpg", "Dom|Köln|http://b.example/d.jpg")
         Dim f = Starte("de-DE")
         Dim f2 = Oeffne(f)
+        ' With no row selected, nothing is deleted.
+        f2.MenuItem2.PerformClick()
+        Assert.Equal(2, f2.ListView1.Items.Count)
         f2.ListView1.Items(0).Selected = True
         Antworte("No")
         f2.MenuItem2.PerformClick()
