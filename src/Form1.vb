@@ -278,7 +278,8 @@ Public Class Form1
         Catch ex As Exception
 
         End Try
-        Label4.Text = "Auswahl: (" & Me.ListView1.Items.Count() & ")"
+        If Sprache = 0 Then Label4.Text = "Auswahl: (" & Me.ListView1.Items.Count() & ")"
+        If Sprache = 1 Then Label4.Text = "Choice: (" & Me.ListView1.Items.Count() & ")"
         Power = True
     End Sub
     Private Sub MenuItem8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
