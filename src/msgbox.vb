@@ -16,22 +16,22 @@ Public Class msgboxX
     End Sub
 
     ''' <summary>
-    ''' Lays out the controls from the form size. With a height of 455, PictureBox1.Top is 455 - 108
+    ''' Lays out the controls from the client size. With a height of 455, PictureBox1.Top is 455 - 108
     ''' = 347, Button1.Top is 455 - 54 = 401 and TextBox1.Height is 455 - 46 - 108 = 301.
     ''' </summary>
     Public Sub display()
         '----------------------------------------------------------------- 
         ' Nachricht: 
         '----------------------------------------------------------------- 
-        Me.PictureBox1.Left = Me.Width - Me.PictureBox1.Width
-        Me.PictureBox1.Top = Me.Height - Me.PictureBox1.Height
-        Me.Button1.Top = Me.Height - Me.PictureBox1.Height / 2
+        Me.PictureBox1.Left = Me.ClientSize.Width - Me.PictureBox1.Width
+        Me.PictureBox1.Top = Me.ClientSize.Height - Me.PictureBox1.Height
+        Me.Button1.Top = Me.ClientSize.Height - Me.PictureBox1.Height / 2
 
-        Me.TextBox1.Height = Me.Height - Me.TextBox1.Top - Me.PictureBox1.Height
+        Me.TextBox1.Height = Me.ClientSize.Height - Me.TextBox1.Top - Me.PictureBox1.Height
         ' The width leaves the same margin on the right as TextBox1.Left leaves on the left.
-        Me.TextBox1.Width = Me.Width - Me.TextBox1.Left * 2
+        Me.TextBox1.Width = Me.ClientSize.Width - Me.TextBox1.Left * 2
 
-        Me.Panel1.Width = Me.Width - Me.Panel1.Left * 2
+        Me.Panel1.Width = Me.ClientSize.Width - Me.Panel1.Left * 2
 
 
     End Sub
