@@ -246,7 +246,6 @@ Public Class Form1
         ' during loading.
         Power = False
         Dim strs() As String
-        Dim ilistenIndex As Integer = 0
         ListView1.Items.Clear()
         Try
             If System.IO.File.Exists("\My Documents\Internet Webcams.txt") = True Then
@@ -261,15 +260,15 @@ Public Class Form1
                         ' Each line holds name|location|URL; a line with fewer than three fields
                         ' gets the missing ones empty, so the rows after it are read too.
                         strs = Split(satz & "||", "|")
-                        Dim urx, bez, ber
-                        urx = strs(0)
-                        bez = strs(1)
-                        ber = strs(2)
+                        Dim bez, ber, urx
+                        bez = strs(0)
+                        ber = strs(1)
+                        urx = strs(2)
                         Dim item As New ListViewItem
                         ListView1.Items.Add(item)
-                        item.Text = urx
-                        item.SubItems.Add(bez)
+                        item.Text = bez
                         item.SubItems.Add(ber)
+                        item.SubItems.Add(urx)
                         item.ImageIndex = 0
                     End If
                 Loop Until satz Is Nothing

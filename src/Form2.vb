@@ -61,10 +61,8 @@ Public Class Form2
 	End Sub
 
 	Sub loadliste()
-		Dim old As Integer
-		Dim alllines() As String
+		Dim felder() As String
 		Dim line As String
-		old = 0
 		ListView1.Items.Clear()
 		Try
 			If IO.File.Exists("\My Documents\Internet Webcams.txt") = True Then
@@ -77,16 +75,16 @@ Public Class Form2
 						' Each line must be name|place|URL. Fields after the third are ignored. A
 						' line with fewer than three fields gets the missing ones empty, so it and
 						' the rows after it are kept when the list is saved.
-						alllines = Split(line & "||", "|")
-						Dim arr1, arr2, arr3
-						arr1 = alllines(0)
-						arr2 = alllines(1)
-						arr3 = alllines(2)
+						felder = Split(line & "||", "|")
+						Dim name, ort, url
+						name = felder(0)
+						ort = felder(1)
+						url = felder(2)
 						Dim AddItem As New ListViewItem()
 						ListView1.Items.Add(AddItem)
-						AddItem.Text = arr1
-						AddItem.SubItems.Add(arr2)
-						AddItem.SubItems.Add(arr3)
+						AddItem.Text = name
+						AddItem.SubItems.Add(ort)
+						AddItem.SubItems.Add(url)
 						AddItem.ImageIndex = 0
 					End If
 				Loop Until line Is Nothing
