@@ -11,7 +11,7 @@ Public Class GPRS
 
     End Sub
 
-    Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub GPRS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call initSprache()
         Call GPRSGET()
 
@@ -82,17 +82,17 @@ Public Class GPRS
         On Error Resume Next
 
         Dim rc As InTheHand.Win32.RegistryKey
-        Dim sussres As String
+        Dim SusRes As String
 
         rc = InTheHand.Win32.Registry.LocalMachine.OpenSubKey("Comm\ConnMgr\Planner\Settings", True)
 
         If RadioButton1.Checked Then
-            sussres = "~GPRS!"
+            SusRes = "~GPRS!"
         Else
-            sussres = ""
+            SusRes = ""
         End If
 
-        rc.SetValue("SuspendResume", sussres)
+        rc.SetValue("SuspendResume", SusRes)
         rc.SetValue("CacheTime", TextBox1.Text, InTheHand.Win32.RegistryValueKind.DWord)
         rc.Close()
 
@@ -108,20 +108,19 @@ Public Class GPRS
 
     Public Sub SoftReset()
 
-        Dim ret As Boolean
-        Dim Quelle As String
+        Dim Frage As String
 
-        ' A Sprache value other than 0 or 1 leaves Quelle empty.
-        If Sprache = 0 Then Quelle = "Wollen Sie jetzt ein Softreset durchführen?"
-        If Sprache = 1 Then Quelle = "Would you like to perform a softreset now?"
+        ' A Sprache value other than 0 or 1 leaves Frage empty.
+        If Sprache = 0 Then Frage = "Wollen Sie jetzt ein Softreset durchführen?"
+        If Sprache = 1 Then Frage = "Would you like to perform a softreset now?"
 
-        Dim msgbutton = MsgBox(Quelle, vbYesNo + vbQuestion, "Softreset...")
+        Dim msgbutton = MsgBox(Frage, vbYesNo + vbQuestion, "Softreset...")
 
 
         ' The reset call runs only after the user answers Yes.
         If msgbutton = vbNo Then Exit Sub
 
-        ret = KernelIoControl(&H101003C, "", 0, "", 0&, 0&)
+        KernelIoControl(&H101003C, "", 0, "", 0&, 0&)
 
 
     End Sub
