@@ -80,7 +80,7 @@ Public Class Form1
         Button1.Top = Me.ClientSize.Height - Button1.Height - 4
         Button1.Left = Me.ClientSize.Width - Button1.Width - 4
         Dim sv
-        sv = CDbl(Me.Height) / CDbl(Me.Width)
+        sv = Me.Height / Me.Width
         ListView1.Width = Me.ClientSize.Width - ListView1.Left * 2
         ListView1.Height = Me.ClientSize.Height - ListView1.Top - Button1.Height - 8
         Label5.Top = ListView1.Top + ListView1.Height + 4
@@ -96,14 +96,14 @@ Public Class Form1
             Dim xf
             ' The ratio comes from the image currently set, so the frame keeps that picture's aspect
             ' after a resize.
-            xf = CDbl(PictureBox1.Image.Width) / CDbl(PictureBox1.Image.Height)
+            xf = PictureBox1.Image.Width / PictureBox1.Image.Height
             PictureBox1.Width = Panel2.Width - 8
             PictureBox1.Height = PictureBox1.Width / xf
             If PictureBox1.Height > Panel2.Height - PictureBox1.Top Then
                 PictureBox1.Height = Panel2.Height - PictureBox1.Top - 4
             End If
             Dim vb
-            vb = CDbl(Me.Width) / CDbl(Me.Height)
+            vb = Me.Width / Me.Height
             If vb >= 1 Then
                 PictureBox1.Width = PictureBox1.Height * xf
                 PictureBox1.Left = (Panel2.Width - PictureBox1.Width) / 2
@@ -138,10 +138,9 @@ Public Class Form1
         ' The Earth satellite entry stores "Sat" instead of a URL; the image URL is built from
         ' today's year, month and day.
         If (bezeichnung = "Erde" Or bezeichnung = "Earth") And urlx = "Sat" Then
-            Dim usatbild, heuteum
+            Dim usatbild
             usatbild = "http://imgs.www.wetter.com/v2/img/wx/SAT_w30/GOES12/l/" & Now.Year
-            heuteum = usatbild & lenX(Now.Month) & lenX(Now.Day) & "0000.jpg"
-            urlx = heuteum
+            urlx = usatbild & lenX(Now.Month) & lenX(Now.Day) & "0000.jpg"
         End If
         ext = datei3(urlx)
         ' Combo index 1 is the video list; its entries and any .wmv or .asx URL go to the media
@@ -150,9 +149,9 @@ Public Class Form1
             ' Results up to 2002 use windows\player.exe, later ones Windows\wmplayer.exe.
             Select Case VersionOS()
                 Case Is <= 2002
-                    Shellx("windows\player.exe", CStr(urlx))
+                    Shellx("windows\player.exe", urlx)
                 Case Else
-                    Shellx("Windows\wmplayer.exe", CStr(urlx))
+                    Shellx("Windows\wmplayer.exe", urlx)
             End Select
             Exit Sub
         End If
@@ -185,7 +184,7 @@ Public Class Form1
         img = New Bitmap(st)
         PictureBox1.Image = img
         Dim xf
-        xf = CDbl(img.Width) / CDbl(img.Height)
+        xf = img.Width / img.Height
 
         PictureBox1.Left = 4
         PictureBox1.Width = Panel2.Width - 8
@@ -195,7 +194,7 @@ Public Class Form1
             PictureBox1.Height = Panel2.Height - PictureBox1.Top - 4
         End If
         Dim vb
-        vb = CDbl(Me.Width) / CDbl(Me.Height)
+        vb = Me.Width / Me.Height
         ' Example: Panel2 640 by 270 and a 4:3 image: width 632 gives height 474, clamped to 242;
         ' width then becomes 323 and left 158.
         If vb > 1 Then
@@ -453,8 +452,7 @@ Public Class Form1
 
     Private Sub MenuItem12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
         On Error Resume Next
-        Dim i, f, width As Object, sv As Integer
-        width = Me.Width
+        Dim i As Object, sv As Integer
         Dim FILE_NAME As Object = Pfad & "vorschau.htm"
         Dim objWriter As System.IO.StreamWriter
         objWriter = System.IO.File.CreateText(FILE_NAME)
