@@ -69,7 +69,7 @@ Public Class Form1
         objReader = New System.IO.StreamReader(copyrt)
         msg = objReader.ReadToEnd
         objReader.Close()
-        MsgBoxB(msg, 64, "Copyright...")
+        MsgBoxB(msg, vbInformation, "Copyright...")
         Me.Focus()
     End Sub
     ''' <summary>
@@ -295,7 +295,7 @@ Public Class Form1
             msgx += "Ein kontinuierlicher Zugang zu den Webcams kann nicht von dem Autor dieses Programms garantiert werden "
             msgx += "und ist abhängig von der Internetverbindung und dem jeweiligen Server. "
             msgx += "Wenn Sie ein dunkles oder schwarzes Bild sehen, dann ist an diesem Ort grade Nacht."
-            MsgBoxB(msgx, 32, "Hilfe...")
+            MsgBoxB(msgx, vbQuestion, "Hilfe...")
         Else
             msgx = "To show the Pictures of a Webcam, you have to be connected to the Internet. "
             msgx += "Most suitable via W-LAN or Active Sync, also via GPRS and UMTS - "
@@ -303,7 +303,7 @@ Public Class Form1
             msgx += "A continuous access to the Webcams can not be ensured by the Author of this program "
             msgx += "and depends on the Internet-connection and the particular Server. "
             msgx += "If you see a dark or black Picture, then, maybe, it is at night at that place."
-            MsgBoxB(msgx, 32, "Help...")
+            MsgBoxB(msgx, vbQuestion, "Help...")
         End If
 
     End Sub
@@ -393,10 +393,10 @@ Public Class Form1
         If Err.Number = 5 Then
             mouse(0)
             If Sprache = 0 Then
-                MsgBox("Es besteht keine Internetverbindung. Stellen Sie eine Verbindung über WLAN, GPRS, UMTS oder Active Sync (PC) her.", 64, "Hinweis...")
+                MsgBox("Es besteht keine Internetverbindung. Stellen Sie eine Verbindung über WLAN, GPRS, UMTS oder Active Sync (PC) her.", vbInformation, "Hinweis...")
             End If
             If Sprache = 1 Then
-                MsgBox("You are not connect with the Internet. Please connect via WLAN, GPRS, UMTS or Active Sync (PC).", 64, "Hint...")
+                MsgBox("You are not connect with the Internet. Please connect via WLAN, GPRS, UMTS or Active Sync (PC).", vbInformation, "Hint...")
             End If
             Exit Sub
         End If
@@ -410,10 +410,10 @@ Public Class Form1
         mouse(0)
         loadSender()
         If Sprache = 0 Then
-            MsgBox("Es wurde ein Update der Webcamliste erfolgreich durchgeführt.", 64, "Update...")
+            MsgBox("Es wurde ein Update der Webcamliste erfolgreich durchgeführt.", vbInformation, "Update...")
         End If
         If Sprache = 1 Then
-            MsgBox("Update of the Webcamlist successful.", 64, "Update...")
+            MsgBox("Update of the Webcamlist successful.", vbInformation, "Update...")
         End If
     End Sub
 

@@ -194,14 +194,12 @@ Public Class Form2
 		If selidx < 0 Then Exit Sub
 		Dim antwort
 		If Sprache = 0 Then
-			' 36 is Yes/No buttons plus the question icon.
-			antwort = MsgBox("Wollen Sie diese Webcam löschen: " & ListView1.Items(selidx).Text & " ?", 36, "Löschen...")
+			antwort = MsgBox("Wollen Sie diese Webcam löschen: " & ListView1.Items(selidx).Text & " ?", vbYesNo + vbQuestion, "Löschen...")
 		End If
 		If Sprache = 1 Then
-			antwort = MsgBox("Would you like delete this webcam: " & ListView1.Items(selidx).Text & " ?", 36, "Delete...")
+			antwort = MsgBox("Would you like delete this webcam: " & ListView1.Items(selidx).Text & " ?", vbYesNo + vbQuestion, "Delete...")
 		End If
-		' 7 is the No answer.
-		If antwort = 7 Then Exit Sub
+		If antwort = vbNo Then Exit Sub
 		ListView1.Items.RemoveAt(selidx)
 		speichern()
 	End Sub
@@ -218,7 +216,7 @@ Public Class Form2
 			nachricht += "Weltweite Webcams finden Sie im Internet, wenn Sie z.B. in Google 'webcams' eingeben. "
 			nachricht += "Wenn Sie eine Webcam gefunden haben, gehen Sie auf das Bild mit der rechten Maustaste > Eigenschaften > Speicherort (URL). "
 			nachricht += "Kopieren Sie diese URL in die o.g. Datei. Java-Applets funktionieren leider nicht."
-			MsgBoxB(nachricht, 64, "Hilfe...")
+			MsgBoxB(nachricht, vbInformation, "Hilfe...")
 		Else
 			nachricht = "You can also edit this list on your Desktop PC. "
 			nachricht += "The name of the file is 'My Documents\Internet Webcams.txt'. "
@@ -228,7 +226,7 @@ Public Class Form2
 			nachricht += "If you found a webcam (only jpg, bmp, gif and without JAVA), then go with right mouse button on this picture: "
 			nachricht += "> Properties > Loaction (URL). "
 			nachricht += "Copy this URL in the file 'Internet Webcams.txt' and sync with Active Sync."
-			MsgBoxB(nachricht, 64, "Help...")
+			MsgBoxB(nachricht, vbInformation, "Help...")
 		End If
 	End Sub
 

@@ -76,7 +76,7 @@ Module Module1
     End Sub
 
     Sub Programminfo2()
-        MsgBoxB(app & vbCrLf & "Version " & ver, 64, "Info...")
+        MsgBoxB(app & vbCrLf & "Version " & ver, vbInformation, "Info...")
     End Sub
 
     Sub mailTorvirel()
